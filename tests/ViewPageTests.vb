@@ -16,7 +16,7 @@ Public Class ViewPageTests
     Public Sub ShowsRecordWithShowCheckedOnlyForOne()
         Dim office As String = Page("?ID=1")
         Assert.Contains("View&nbsp;Table: Client Contact Type", office)
-        Assert.Matches("<script type=""text/javascript"">[^<]*var ClientContactType_view = [^<]*ValidateRequired = true;[^<]*</script>", office)
+        Assert.Matches("<script type=""text/javascript"">\s*<!--[^<]*var ClientContactType_view = [^<]*ValidateRequired = true;[^<]*</script>", office)
         Assert.Contains(">Back to List</a>", office)
         Assert.Contains("<div>Office</div>", office)
         Assert.Contains("value=""1"" checked ", office)
