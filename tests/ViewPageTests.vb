@@ -21,8 +21,9 @@ Public Class ViewPageTests
         Assert.Contains("<div>Office</div>", office)
         Assert.Contains("value=""1"" checked ", office)
         Assert.Contains("<a href=""ClientContactTypeview.aspx?ID=1&amp;export=excel"">Export to Excel</a>", office)
-        Assert.Contains("<div>Mobile</div>", Page("?ID=2"))
-        Assert.Contains("value=""0"" onclick", Page("?ID=2"))
+        Dim mobile As String = Page("?ID=2")
+        Assert.Contains("<div>Mobile</div>", mobile)
+        Assert.Contains("value=""0"" onclick", mobile)
     End Sub
 
     <Theory>
